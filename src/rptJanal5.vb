@@ -14,7 +14,7 @@ Public Class rptJanal5
 	Private WithEvents PageFooter As DataDynamics.ActiveReports.PageFooter = Nothing
 
 	Public Sub InitializeReport()
-		LoadLayout(Me.GetType, "JanalView.rptJanal5.rpx")
+		LoadLayout(Me.GetType, "JanalView." & Me.GetType.Name & ".rpx")
 		Me.PageHeader = Me.Sections("PageHeader")
         Me.GroupHeader1 = Me.Sections("GroupHeader1")
 		Me.Detail = Me.Sections("Detail")
