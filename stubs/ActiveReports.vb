@@ -2,12 +2,6 @@
 ' only the members that the program's reports and form use. Run lays the report out for real from
 ' its layout file (XML, sizes in points) and the records that FetchData hands it; PdfExport writes
 ' the pages through PDFsharp and Document.Print hands them to the printer stand-in.
-Imports System.Globalization
-Imports System.IO
-Imports System.Xml.Linq
-Imports PdfSharp.Drawing
-Imports PdfSharp.Fonts
-Imports PdfSharp.Pdf
 
 Namespace DataDynamics.ActiveReports
 

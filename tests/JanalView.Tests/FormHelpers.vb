@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The form tests drive one window at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

@@ -86,7 +86,7 @@ End Class
 Public Class MakeIndexTests
 
     Private Shared Function Keys(ByVal frm As JanalView.frmJanalView) As Long()
-        Return frm.GetType.GetField("mlngKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)
+        Return frm.GetType.GetField("mlngKey", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
     End Function
 
     <Fact>
