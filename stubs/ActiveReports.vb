@@ -66,7 +66,7 @@ Namespace DataDynamics.ActiveReports
                 Dim eArgs As New FetchEventArgs With {.EOF = True}
                 RaiseEvent FetchData(Me, eArgs)
                 If eArgs.EOF Then Exit Do
-                Dim objValue As Object = If(objGroup Is Nothing, Nothing, Fields(objGroup.DataField).Value)
+                Dim objValue As Object = Fields(objGroup.DataField).Value
                 If objPage Is Nothing OrElse intRow = intLines * objDetail.ColumnCount OrElse
                    (objGroup.NewPage AndAlso Not Equals(objValue, objGroupValue)) Then
                     objPage = New Document.Page
