@@ -72,7 +72,8 @@ Public Class rptJanal5
 
 	Private Sub PageHeader_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageHeader.Format
 		' mstrTemp is the record fetched last, so the header shows that record's business date. It
-		' fails if no row has been fetched yet.
+		' stays blank if no row has been fetched yet.
+		If mstrTemp Is Nothing Then Exit Sub
 		txtEigyoubi.Text = mstrTemp.Substring(0, 4) & "年" & mstrTemp.Substring(4, 2) & "月" & mstrTemp.Substring(6, 2) & "日"
 	End Sub
 

@@ -46,7 +46,8 @@ Namespace DataDynamics.ActiveReports
 
         ' Lays the records out column by column below the page header. A page ends when its columns
         ' are full or when a group field that starts a new page changes; the page header is
-        ' formatted once the page's first record has been fetched.
+        ' formatted once the page's first record has been fetched. With no record, one page holds
+        ' only the page header.
         Public Sub Run(Optional ByVal blnWait As Boolean = True)
             Dim objHeader As PageHeader = Nothing, objGroup As GroupHeader = Nothing, objDetail As Detail = Nothing
             For Each objSection In Sections.Values
@@ -82,6 +83,10 @@ Namespace DataDynamics.ActiveReports
                                 Document.Margin + objHeader.Height + (intRow Mod intLines) * objDetail.Height, Document.Pages.Count)
                 intRow += 1
             Loop
+            If objPage Is Nothing Then
+                Document.Pages.Add(New Document.Page)
+                objHeader.Place(Document.Pages(0), Document.Margin, Document.Margin, 1)
+            End If
             For Each objItem In Document.Pages.SelectMany(Function(p) p.Items).Where(Function(i) i.Summary = "PageCount")
                 objItem.Text = Document.Pages.Count.ToString
             Next

@@ -65,6 +65,14 @@ Public Class ReportTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub EmptyReportHasOnlyTheHeader()
+        JanalView.gdtbData = New DataTable
+        Dim rpt As New JanalView.rptJanal5
+        rpt.Run()
+        Assert.Single(rpt.Document.Pages)
+    End Sub
+
     ' 48 slips of day 1 are 527 rows: one page in 5 columns, three in 3 columns.
     <Theory>
     <InlineData(5, 1)>
