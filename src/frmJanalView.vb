@@ -454,9 +454,11 @@ Public Class frmJanalView
         Me.lblMessage.Text = "Appending ...  " + strFileName
         Me.lblMessage.Refresh()
 
-        AppendJanal(strFileName, Me.lblDir.Text, strKaisya)
-
-        Me.lblMessage.Text = "Append Complete !"
+        If AppendJanal(strFileName, Me.lblDir.Text, strKaisya) Then
+            Me.lblMessage.Text = "Append Complete !"
+        Else
+            Me.lblMessage.Text = "Append Failure !"
+        End If
         Me.lblMessage.Refresh()
 
         mstrSerchFile = ""
@@ -560,10 +562,10 @@ Public Class frmJanalView
                     ' each switch.
                     If strOldFile <> strFilename Then
                         If Not (objWriteStream Is Nothing) Then objWriteStream.Close() : objWriteStream = Nothing
-                        ' Any nonzero result from MakeIndex ends the loop; lines not yet read are
-                        ' not appended.
+                        ' Any nonzero result from MakeIndex ends the append as a failure; lines
+                        ' not yet read are not appended.
                         If MakeIndex(strFilename) Then
-                            Exit Do
+                            Exit Function
                         End If
                         objWriteStream = New StreamWriter(strFilename, True, Encoding.UTF8)
                     End If

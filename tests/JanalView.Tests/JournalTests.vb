@@ -108,9 +108,15 @@ Public Class MakeIndexTests
     Public Sub IndexFailsWhenLinesOutnumberSlots()
         Dim strFile = Path.Combine(NewFolder(), "200801-K1T00001R001.JNL")
         File.WriteAllLines(strFile, Enumerable.Repeat("20080101" + vbTab + "00001" + vbTab + "001" + vbTab + "00000001" + vbTab + "001" + vbTab + "01" + vbTab + "x", 3))
+        Dim strLog = Path.Combine(Application.StartupPath, "JanalView.LOG")
         Using frm = OpenForm("")
             Assert.Equal(-2, CallPrivate(frm, "MakeIndex", strFile))
+            Assert.Contains("■MakeIndex Failure " + strFile, File.ReadAllLines(strLog).Last)
+            ' The append into that file fails, with no success logged.
+            Dim strRaw = Path.Combine(Path.GetDirectoryName(strFile), "0801123456-REN-JANAL.TXT")
+            File.WriteAllLines(strRaw, {"20080101000010010000000200101内容"})
+            Assert.False(CallPrivate(frm, "AppendJanal", strRaw, Path.GetDirectoryName(strFile), "1"))
         End Using
-        Assert.Contains("■MakeIndex Failure " + strFile, File.ReadAllLines(Path.Combine(Application.StartupPath, "JanalView.LOG")).Last)
+        Assert.Contains("■MakeIndex Failure ", File.ReadAllLines(strLog).Last)
     End Sub
 End Class
