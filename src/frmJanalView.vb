@@ -319,7 +319,11 @@ Public Class frmJanalView
         Frm.Show()
         Frm.Refresh()
 
-        DisplayData(strFileName1)
+        Try
+            DisplayData(strFileName1)
+        Catch ex As Exception
+            MessageBox.Show(strFileName1 + "  " + ex.Message, "確認", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
 
         Frm.Close()
         Frm = Nothing

@@ -37,6 +37,13 @@ Public Class JournalTests
             frm.txtDenp.Text = "300"
             frm.txtDenpEnd.Text = "999"
             Assert.Equal({"該当のジャーナルは在りません"}, Answer(AddressOf frm.btn11.PerformClick))
+            ' A short line stops the search with its error, and the form can search again.
+            frm.lblDir.Text = NewFolder()
+            File.WriteAllLines(Path.Combine(frm.lblDir.Text, "200801-K1T00001R001.JNL"), {"2008010"})
+            Dim messages = Answer(AddressOf frm.btn11.PerformClick)
+            Assert.StartsWith(frm.lblDir.Text + "\200801-K1T00001R001.JNL  ", messages(0))
+            Assert.Equal("該当のジャーナルは在りません", messages(1))
+            Assert.True(frm.btn11.Enabled)
         End Using
     End Sub
 
