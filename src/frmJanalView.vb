@@ -214,6 +214,7 @@ Public Class frmJanalView
             Dlg.lblMaisuu3.Text = "約 " + intMaisuu.ToString + " 枚"
 
             Dlg.ShowDialog()
+            Dlg.Dispose()
             If Dlg.DialogResult <> Windows.Forms.DialogResult.Yes Then
                 Me.Refresh()
                 Exit Sub
@@ -259,6 +260,7 @@ Public Class frmJanalView
         Dlg.lblMaisuu3.Text = "約 " + intMaisuu.ToString + " 枚"
 
         Dlg.ShowDialog()
+        Dlg.Dispose()
         If Dlg.DialogResult <> Windows.Forms.DialogResult.Yes Then
             Me.Refresh()
             Exit Sub
