@@ -350,7 +350,7 @@ Public Class frmJanalView
         Dim intHizuke, intHizukeFrom, intHizukeTo As Integer
         Dim intDenp, intDenpFrom, intDenpTo As Integer
         Dim drwHedda As DataRow
-        Dim LngKeyOld As Integer = -1
+        Dim intDenpOld As Integer = -1
 
         intHizukeFrom = Me.txtDayFrom.Text
         intHizukeTo = Me.txtDayTo.Text
@@ -374,8 +374,8 @@ Public Class frmJanalView
                         ' A separator row starts each new slip number except the first. Only the
                         ' slip number is compared, so the same number on a new day adds no
                         ' separator.
-                        If LngKeyOld <> intDenp Then
-                            If LngKeyOld <> -1 Then
+                        If intDenpOld <> intDenp Then
+                            If intDenpOld <> -1 Then
                                 '取り敢えず空行セット
                                 drwHedda = gdtbData.NewRow
                                 ' Fields plus their two-space separators run 10+7+5+10+5+2 = 39
@@ -388,7 +388,7 @@ Public Class frmJanalView
                                 drwHedda.Item("Key") = strSoc.Replace(vbTab, "").Substring(0, 27)
                                 gdtbData.Rows.Add(drwHedda)
                             End If
-                            LngKeyOld = intDenp
+                            intDenpOld = intDenp
                         End If
                         drwHedda = gdtbData.NewRow
                         ' In VB "\\" is two characters, so doubled backslashes appear singly. This
@@ -544,7 +544,7 @@ Public Class frmJanalView
         ' 戻値：True  ：処理完了
         '     ：False ：エラー
         '-------------------------------------------------------------------------------
-        Dim strSoc, strFilename, intDenpNo, strOldFile As String
+        Dim strSoc, strFilename, strDenpNo, strOldFile As String
         Dim objWriteStream As StreamWriter = Nothing
         Dim intJAdded As Integer
 
@@ -576,11 +576,11 @@ Public Class frmJanalView
                         objWriteStream = New StreamWriter(strFilename, True, Encoding.UTF8)
                     End If
                     strOldFile = strFilename
-                    intDenpNo = strSoc.Substring(6, 2) + strSoc.Substring(16, 11)
+                    strDenpNo = strSoc.Substring(6, 2) + strSoc.Substring(16, 11)
                     ' A negative BinarySearch result means day + slip + line is not yet in the
                     ' saved file, so only those lines are appended. mlngKey is not updated here,
                     ' so repeats inside the source file are each written.
-                    If 0 > Array.BinarySearch(mlngKey, CLng(intDenpNo)) Then  'デフォルトの抽出条件にない伝票は追記する
+                    If 0 > Array.BinarySearch(mlngKey, CLng(strDenpNo)) Then  'デフォルトの抽出条件にない伝票は追記する
                         objWriteStream.WriteLine(AddTab(strSoc))
                         intJAdded += 1
                     End If
