@@ -651,16 +651,13 @@ Public Class frmJanalView
     ''' slip(8), line(3) and kind(2), and the rest is detail. A line under 29 characters throws.
     ''' </summary>
     Private Function AddTab(ByVal strSoc As String) As String
-        Dim strRtn As String
-
-        strRtn = strSoc.Substring(0, 8) + vbTab +
+        AddTab = strSoc.Substring(0, 8) + vbTab +
                  strSoc.Substring(8, 5) + vbTab +
                  strSoc.Substring(13, 3) + vbTab +
                  strSoc.Substring(16, 8) + vbTab +
                  strSoc.Substring(24, 3) + vbTab +
                  strSoc.Substring(27, 2) + vbTab +
                  strSoc.Substring(29, strSoc.Length - 29)
-        AddTab = strRtn
     End Function
 
     Public Sub Write_Log(ByVal strFunction As String, _
